@@ -10,9 +10,9 @@ Public Class Main
 
         ' Image.FromFile throws if a file under dat is missing, and it keeps the file locked while
         ' the image is alive.
-        imgChr = Image.FromFile(crntDir & "\dat\ch.bmp")
-        imgChr2 = Image.FromFile(crntDir & "\dat\ch2.bmp")
-        imgWaku = Image.FromFile(crntDir & "\dat\waku.bmp")
+        imgChr = Image.FromFile(crntDir & "/dat/ch.bmp")
+        imgChr2 = Image.FromFile(crntDir & "/dat/ch2.bmp")
+        imgWaku = Image.FromFile(crntDir & "/dat/waku.bmp")
 
         '保存ファイルの読み込み
         LoadSave.LoadDat()
