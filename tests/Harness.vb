@@ -39,18 +39,19 @@ Module Harness
     End Sub
 
     ''' <summary>
-    ''' Runs act, answering the first modal box it opens with the button of that text (Nothing
-    ''' closes the box), and returns the box's message, or Nothing when no box opened.
+    ''' Runs act, answering the first modal box or dialog it opens with the button of that text
+    ''' (Nothing closes it), and returns the box's message (for another dialog, its type name), or
+    ''' Nothing when none opened.
     ''' </summary>
     Public Function Answer(ByVal button As String, ByVal act As Action) As String
         Dim said As String = Nothing
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is Main Then Continue For
+                                       If TypeOf f Is Main OrElse Not f.Visible Then Continue For
                                        timer.Stop()
                                        Dim text As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       said = If(text Is Nothing, f.Text, CStr(text.GetValue(f)))
+                                       said = If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f)))
                                        Dim target As Control = Find(f, button)
                                        If target Is Nothing Then f.Close() Else CType(target, Button).PerformClick()
                                        Exit Sub
