@@ -314,6 +314,7 @@ Public Class Main
             listHen.Height = Me.Height - (btnHenAdd.Top + 100)
             pnlHensyu.Visible = True
             lbHen.Text = "身体の最高調のファイルを編集中です。"
+            listHen.Items.Clear()
             LoadSave.LoadHensyuuFile("\dat\msgps.dat")
 
         End If
@@ -611,8 +612,7 @@ Public Class Main
             If MessageBox.Show("選択行のコメントを、編集中のテキストに置き換えますか？", "確認", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
-            listHen.Items.Insert(listHen.SelectedIndex, txtHen.Text)
-            listHen.Items.RemoveAt(listHen.SelectedIndex)
+            listHen.Items(listHen.SelectedIndex) = txtHen.Text
         ElseIf sender Is btnHenSave Then
             LoadSave.SaveHensyuuFile(strHenFilenName)
         ElseIf sender Is btnHenEnd Then
