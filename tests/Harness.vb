@@ -38,6 +38,10 @@ Module Harness
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    Public Sub TwoMembers(ByVal dat As String)
+        File.WriteAllText(Path.Combine(dat, "user.dat"), "花子,1990,5,20" & vbCrLf & "太郎,1985,8,3" & vbCrLf)
+    End Sub
+
     ''' <summary>
     ''' Runs act, answering the first modal box or dialog it opens with the button of that text
     ''' (Nothing closes it), and returns the box's message (for another dialog, its type name), or

@@ -2,10 +2,6 @@ Imports System.Drawing.Printing
 Imports System.Reflection
 
 Public Class MainScreenTests
-    Private Shared Sub Member(ByVal dat As String)
-        File.WriteAllText(Path.Combine(dat, "user.dat"), "花子,1990,5,20" & vbCrLf & "太郎,1985,8,3" & vbCrLf)
-    End Sub
-
     <Fact>
     Public Sub RegisterAddsTheRecordToTheListsAndRefusesBadInput()
         Harness.Run(Sub(f)
@@ -38,7 +34,7 @@ Public Class MainScreenTests
                         Assert.Equal({"太郎,1985,8,3"}, f.listUser.Items.Cast(Of String)())
                         Assert.Equal({"太郎"}, f.listUserV.Items.Cast(Of String)())
                         Assert.Equal({"太郎"}, f.listAdm.Items.Cast(Of String)())
-                    End Sub, AddressOf Member)
+                    End Sub, AddressOf TwoMembers)
     End Sub
 
     <Fact>
@@ -49,7 +45,7 @@ Public Class MainScreenTests
                         Assert.Equal(#8/3/1985#, MyBirth)
                         Dim days As Long = DateDiff(DateInterval.Day, #8/3/1985#, Date.Today)
                         Assert.Equal({"太郎", "生年月日:" & #8/3/1985#, "本日までの経過日数:" & days & "日"}, f.txtUSerInf.Lines)
-                    End Sub, AddressOf Member)
+                    End Sub, AddressOf TwoMembers)
     End Sub
 
     <Fact>
@@ -61,7 +57,7 @@ Public Class MainScreenTests
                         f.btnAddUser.PerformClick()
                         f.btnSaveUser.PerformClick()
                         saved = File.ReadAllText(Path.Combine(crntDir, "dat", "user.dat"))
-                    End Sub, AddressOf Member)
+                    End Sub, AddressOf TwoMembers)
         Assert.Equal("花子,1990,5,20" & vbLf & "太郎,1985,8,3" & vbLf & "次郎,2001,12,31" & vbLf, saved.Replace(vbCr, ""))
         Harness.Run(Sub(f) Assert.Equal({"花子", "太郎", "次郎"}, f.listUserV.Items.Cast(Of String)()),
                     Sub(dat) File.WriteAllText(Path.Combine(dat, "user.dat"), saved))

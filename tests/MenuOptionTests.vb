@@ -26,7 +26,7 @@ Public Class MenuOptionTests
                         f.btnAdSet.PerformClick()
                         Assert.Equal("太郎", f.lbAdm.Text)
                         saved = File.ReadAllText(Path.Combine(crntDir, "dat", "adm.dat"))
-                    End Sub, Sub(dat) File.WriteAllText(Path.Combine(dat, "user.dat"), "花子,1990,5,20" & vbCrLf & "太郎,1985,8,3" & vbCrLf))
+                    End Sub, AddressOf TwoMembers)
         Assert.Equal("太郎,1985,8,3", saved.TrimEnd())
         Harness.Run(Sub(f)
                         Assert.Equal("太郎", MyName)
