@@ -66,7 +66,7 @@ Module LoadSave
         Dim s As String
         Dim r() As String
         Try
-            Dim fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -83,6 +83,7 @@ Module LoadSave
                 Main.lbAdm.Text = r(0) & "さん"
             Loop
             fs.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
         End Try
@@ -113,7 +114,7 @@ Module LoadSave
         Dim s As String
         Dim r() As String
         Try
-            Dim fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -147,6 +148,7 @@ Module LoadSave
                 End If
             Loop
             fs.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
         End Try
@@ -192,7 +194,7 @@ Module LoadSave
         Dim s As String
         Dim r() As String
         Try
-            Dim fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -207,6 +209,7 @@ Module LoadSave
                 End If
             Loop
             fs.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
         End Try
@@ -253,7 +256,7 @@ Module LoadSave
         Dim s As String
         Dim r() As String
         Try
-            Dim fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -270,6 +273,7 @@ Module LoadSave
                 End If
             Loop
             fs.Close()
+            End Using
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
         End Try

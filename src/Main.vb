@@ -375,9 +375,11 @@ Public Class Main
 
 #Region "メニュー処理周り"
     ''' <summary>
-    ''' Every menu button first hides all panels, then shows the one it owns.
+    ''' Every menu button first hides all panels, then shows the one it owns. 終了 answered No
+    ''' shows the panel that was open again.
     ''' </summary>
     Private Sub Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnMain.Click, btnInfo.Click, btnAdm.Click, btnShindan.Click, btnShinBc.Click, btnShinSt.Click, btnEnd.Click
+        Dim pnlOpen As Panel = Array.Find({pnlInfo, pnlMain, pnlAdm}, Function(p) p.Visible)
         pnlInfo.Visible = False
         pnlMain.Visible = False
         pnlAdm.Visible = False
@@ -430,6 +432,8 @@ Public Class Main
         ElseIf sender Is btnEnd Then
             If MessageBox.Show("終了しますか？", "終了確認", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes Then
                 Application.Exit()
+            Else
+                pnlOpen.Visible = True
             End If
 
         End If
@@ -440,17 +444,17 @@ Public Class Main
         If sender Is btnSk1 Then
             picMain.BackColor = Color.Black
 
-            MyLine = New System.Drawing.Pen(Color.Wheat, 1)
-            MyLine3 = New System.Drawing.Pen(Color.White, 1)
-            MyBrs = New SolidBrush(Color.White)
-            MyBrs2 = New SolidBrush(Color.Yellow)
+            MyLine.Color = Color.Wheat
+            MyLine3.Color = Color.White
+            MyBrs.Color = Color.White
+            MyBrs2.Color = Color.Yellow
         ElseIf sender Is btnSk2 Then
             picMain.BackColor = Color.White
 
-            MyLine = New System.Drawing.Pen(Color.Black, 1)
-            MyLine3 = New System.Drawing.Pen(Color.Black, 1)
-            MyBrs = New SolidBrush(Color.Black)
-            MyBrs2 = New SolidBrush(Color.Blue)
+            MyLine.Color = Color.Black
+            MyLine3.Color = Color.Black
+            MyBrs.Color = Color.Black
+            MyBrs2.Color = Color.Blue
         ElseIf sender Is btnClP Then
             If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 btnClP.BackColor = ColorDialog1.Color

@@ -219,10 +219,12 @@ Module Print
                     Exit For
                 End If
             Next
+            Fo2.Dispose()
 
         Catch ex As Exception
 
         End Try
+        Fo.Dispose()
 
     End Sub
 
