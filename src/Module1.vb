@@ -2,7 +2,7 @@ Module Module1
     ''''''初期設定''''''
     Public crntDir As String = My.Computer.FileSystem.CurrentDirectory
     Public path_Save As String
-    Public fontA As Font = New Font("MS ゴシック", 10)
+    Public fontA As Font = New Font("ＭＳ ゴシック", 10)
     Public bioX As Single
     Public bioY As Single
     Public MyName As String = "名無し"
@@ -24,7 +24,7 @@ Module Module1
     Public MyBrsP As New SolidBrush(Color.Red)
     Public MyBrsS As New SolidBrush(Color.SkyBlue)
     Public MyBrsI As New SolidBrush(Color.YellowGreen)
-    Public fontLC As New Font("MS ゴシック", 12)
+    Public fontLC As New Font("ＭＳ ゴシック", 12)
     Public MyBrsLC As New SolidBrush(Color.Black)
 
     Public Const fileNameShindan As String = "\dat\sndn.dat"

@@ -42,9 +42,9 @@ Module Print
 
         'フォントの大きさ合わせる
         If pX <= pY Then
-            Fo = New Font("MS ゴシック", Single.Parse(pX / 100))
+            Fo = New Font("ＭＳ ゴシック", Single.Parse(pX / 100))
         Else
-            Fo = New Font("MS ゴシック", Single.Parse(pY / 100))
+            Fo = New Font("ＭＳ ゴシック", Single.Parse(pY / 100))
         End If
 
         'ページ余白を取得
@@ -157,7 +157,7 @@ Module Print
 
             e.Graphics.DrawString(TitTmp, Fo, Brushes.Black, T + Fo.Size, BCX + Fo.Size)
 
-            Dim Fo2 As Font = New Font("MS ゴシック", Single.Parse((pY - BCX) / 40))
+            Dim Fo2 As Font = New Font("ＭＳ ゴシック", Single.Parse((pY - BCX) / 40))
             e.Graphics.DrawString(tmpDt.Date.Year & "年" & tmpDt.Date.Month & "月", Fo2, Brushes.Black, T + pX / 2 - (Fo2.Size * 5), BCX)
 
 
