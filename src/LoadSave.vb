@@ -2,10 +2,8 @@ Module LoadSave
     Public Sub SaveDat()
         ' path_Save is shared, and every load or save here overwrites it with its own file.
         path_Save = crntDir & "\dat\user.dat"
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
             Dim i As Integer
             For i = 0 To Main.listUser.Items.Count - 1
                 fs.WriteLine(Main.listUser.Items(i))
@@ -18,10 +16,8 @@ Module LoadSave
 
     Public Sub LoadDat()
         path_Save = crntDir & "\dat\user.dat"
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Dim fs As New System.IO.StreamReader(path_Save, System.Text.Encoding.Default)
             Dim s As String
             Dim r() As String
             Do
@@ -45,10 +41,8 @@ Module LoadSave
     Public Sub SaveADMDat(ByVal e As Integer)
         path_Save = crntDir & "\dat\adm.dat"
 
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
 
             ' Writes the whole user.dat record at index e, so adm.dat keeps the
             ' name,year,month,day layout that LoadADMDat reads.
@@ -61,12 +55,10 @@ Module LoadSave
 
     Public Sub LoadADMDat()
         path_Save = crntDir & "\dat\adm.dat"
-        Dim csvfile As String
-        csvfile = path_Save
         Dim s As String
         Dim r() As String
         Try
-            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(path_Save, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -91,10 +83,8 @@ Module LoadSave
 
     Public Sub SaveOption()
         path_Save = crntDir & "\dat\conf.dat"
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
             fs.WriteLine("生年月日最小最大," & Main.txtNo11.Text & "," & Main.txtNo12.Text)
             fs.WriteLine("基準日最小最大," & Main.txtNo21.Text & "," & Main.txtNo22.Text)
             fs.WriteLine("身体色," & MyBrsP.Color.R & "," & MyBrsP.Color.G & "," & MyBrsP.Color.B)
@@ -109,12 +99,10 @@ Module LoadSave
 
     Public Sub LoadOption()
         path_Save = crntDir & "\dat\conf.dat"
-        Dim csvfile As String
-        csvfile = path_Save
         Dim s As String
         Dim r() As String
         Try
-            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(path_Save, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -171,10 +159,8 @@ Module LoadSave
     Public Sub SaveMargin()
         path_Save = crntDir & "\dat\mg.dat"
 
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
 
             ' The field order top, bottom, left, right matches r(1) to r(4) in LoadMargin.
             fs.WriteLine("余白," + Main.txtPRN_MT.Text + "," + Main.txtPRN_MB.Text + "," + Main.txtPRN_ML.Text + "," + Main.txtPRN_MR.Text)
@@ -189,12 +175,10 @@ Module LoadSave
     Public Sub LoadMargin()
         path_Save = crntDir & "\dat\mg.dat"
 
-        Dim csvfile As String
-        csvfile = path_Save
         Dim s As String
         Dim r() As String
         Try
-            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(path_Save, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -216,13 +200,11 @@ Module LoadSave
     End Sub
 
     Public Sub SaveShindanNew()
-        path_Save = crntDir & "\dat\sndn.dat"
+        path_Save = crntDir & fileNameShindan
 
-        Dim csvfile As String
-        csvfile = path_Save
         Try
             ' Opening with append False truncates sndn.dat, which removes every stored reading.
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
 
             fs.Close()
         Catch ex As Exception
@@ -231,12 +213,10 @@ Module LoadSave
     End Sub
 
     Public Sub SaveShindan()
-        path_Save = crntDir & "\dat\sndn.dat"
+        path_Save = crntDir & fileNameShindan
 
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, True, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, True, System.Text.Encoding.Default)
 
             ' Append mode adds one line per call. Trimming CR and LF from the ends keeps the
             ' record as one line: name, birth date, result and lucky item.
@@ -249,14 +229,12 @@ Module LoadSave
     End Sub
 
     Public Sub LoadShindan()
-        path_Save = crntDir & "\dat\sndn.dat"
+        path_Save = crntDir & fileNameShindan
 
-        Dim csvfile As String
-        csvfile = path_Save
         Dim s As String
         Dim r() As String
         Try
-            Using fs As New System.IO.StreamReader(csvfile, System.Text.Encoding.Default)
+            Using fs As New System.IO.StreamReader(path_Save, System.Text.Encoding.Default)
             Do
                 s = fs.ReadLine()
                 If s Is Nothing Then
@@ -303,10 +281,8 @@ Module LoadSave
     Public Sub SaveHensyuuFile(ByVal i As String)
         path_Save = crntDir & i
 
-        Dim csvfile As String
-        csvfile = path_Save
         Try
-            Dim fs = New System.IO.StreamWriter(csvfile, False, System.Text.Encoding.Default)
+            Dim fs = New System.IO.StreamWriter(path_Save, False, System.Text.Encoding.Default)
 
             Dim s As String
             ' Items must be strings, as LoadHensyuuFile adds them. The file is rewritten in list

@@ -283,7 +283,7 @@ Module Shindan
             End If
 
         End While
-            Dim savFileName As String = crntDir & "\dat\sndn.dat"
+            Dim savFileName As String = crntDir & fileNameShindan
             Dim dtOld As Date
             Dim dtNew As Date
             dtOld = System.IO.File.GetLastWriteTime(savFileName)
