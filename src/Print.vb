@@ -13,7 +13,6 @@ Module Print
 
         Dim yW As Single '横軸比率
 
-        Dim sM As Integer
         Dim d As System.DateTime
 
         Dim Fo As System.Drawing.Font
@@ -42,9 +41,9 @@ Module Print
 
         'フォントの大きさ合わせる
         If pX <= pY Then
-            Fo = New Font("ＭＳ ゴシック", Single.Parse(pX / 100))
+            Fo = New Font("ＭＳ ゴシック", pX / 100)
         Else
-            Fo = New Font("ＭＳ ゴシック", Single.Parse(pY / 100))
+            Fo = New Font("ＭＳ ゴシック", pY / 100)
         End If
 
         'ページ余白を取得
@@ -60,10 +59,10 @@ Module Print
 
         Dim tmpDt As DateTime = DateTime.Parse(Main.cmbBY.Text & "/" & Main.cmbBM.Text & "/1")
 
-        Dim zzz As Integer = -3
+        Dim dayOffset As Integer = -3
 
 
-        d = tmpDt.Date.AddDays(zzz)
+        d = tmpDt.Date.AddDays(dayOffset)
         i = 35
 
         '１行の幅取得
@@ -83,7 +82,6 @@ Module Print
         Dim yI As Single = 0
 
         yW = fontA.Size / 2
-        sM = Int(dtBase.Date.Month)
 
         '文字列配列
 
@@ -110,7 +108,7 @@ Module Print
 
                 e.Graphics.DrawLine(Pens.Black, T, hyoji, pX + T, hyoji)
 
-                e.Graphics.DrawLine(MyLine, T + (zzz * W) + yW, ACX + L, T + (zzz * W) + yW, BCX)
+                e.Graphics.DrawLine(MyLine, T + (dayOffset * W) + yW, ACX + L, T + (dayOffset * W) + yW, BCX)
 
                 e.Graphics.DrawString("＋", Fo, Brushes.Black, T, ACX + Fo.Size)
                 e.Graphics.DrawString("0", Fo, Brushes.Black, T, hyoji - Fo.Size)
@@ -157,7 +155,7 @@ Module Print
 
             e.Graphics.DrawString(TitTmp, Fo, Brushes.Black, T + Fo.Size, BCX + Fo.Size)
 
-            Dim Fo2 As Font = New Font("ＭＳ ゴシック", Single.Parse((pY - BCX) / 40))
+            Dim Fo2 As Font = New Font("ＭＳ ゴシック", (pY - BCX) / 40)
             e.Graphics.DrawString(tmpDt.Date.Year & "年" & tmpDt.Date.Month & "月", Fo2, Brushes.Black, T + pX / 2 - (Fo2.Size * 5), BCX)
 
 
