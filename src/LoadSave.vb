@@ -258,7 +258,7 @@ Module LoadSave
     End Sub
 
     Public Sub LoadHensyuuFile(ByVal i As String)
-        strHenFilenName = i
+        strHenFileName = i
         path_Save = crntDir & i
         Dim s As String
         Try

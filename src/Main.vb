@@ -1,6 +1,6 @@
 Public Class Main
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '表示サイズを設定
         Me.Size = New Size(1024, 768)
@@ -74,7 +74,7 @@ Public Class Main
         pnlMain.Visible = True
     End Sub
 
-    Private Sub Form1_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ClientSizeChanged
+    Private Sub Main_ClientSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ClientSizeChanged
         ' Keeps the diagnosis panel left of the character image, which Paint draws at Me.Width -
         ' 500. With the 350 px width set in Load, the panel sits at Me.Width - 850.
         pnlShindan.Location = New Point(Me.Width - 500 - pnlShindan.Width, 300)
@@ -101,7 +101,7 @@ Public Class Main
     End Sub
 
 #Region "描画アレコレ"
-    Private Sub PictureBox1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picMain.Paint
+    Private Sub picMain_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles picMain.Paint
 
 
 
@@ -116,15 +116,14 @@ Public Class Main
 
         Dim X0 As Single = 60
         Dim Y0 As Single = 10
-        Dim findDatey As Single = 0
-        Dim findDatep As Single = 0
-        Dim findDates As Single = 0
+        Dim findDateP As Single = 0
+        Dim findDateS As Single = 0
+        Dim findDateI As Single = 0
         ' Half the font size, used to centre the glyphs on the ticks and on the curve points.
-        Dim ccc As Single = fontA.Size / 2
+        Dim halfFont As Single = fontA.Size / 2
         Dim axisX As Single = 160
 
 
-        Dim BASEMON As Integer = Int(dtBase.Date.Month)
         Dim i As Integer
 
         Try
@@ -150,33 +149,33 @@ Public Class Main
                 e.Graphics.DrawLine(MyLine3, X0, Y0 + 45, picMain.Width - X0, Y0 + 45)
 
 
-                ' A short tick under each date, shifted by ccc to sit under the middle of the
+                ' A short tick under each date, shifted by halfFont to sit under the middle of the
                 ' digits.
-                e.Graphics.DrawLine(MyLine3, X0 + i * mmDpi + ccc, Y0 + 45, X0 + i * mmDpi + ccc, Y0 + 55)
+                e.Graphics.DrawLine(MyLine3, X0 + i * mmDpi + halfFont, Y0 + 45, X0 + i * mmDpi + halfFont, Y0 + 55)
                 e.Graphics.DrawLine(MyLine3, X0, Y0 + 280, picMain.Width - X0, Y0 + 280)
                 e.Graphics.DrawLine(MyLine3, X0, Y0 + axisX, picMain.Width - X0, Y0 + axisX)
 
 
                 ' Column subDay is always the focus date, because dtBase is kept at that date
                 ' minus subDay. With subDay 3 the dotted line falls on the fourth column.
-                e.Graphics.DrawLine(MyLine, X0 + subDay * mmDpi + ccc, Y0, X0 + subDay * mmDpi + ccc, 300 - Y0)  '本日を示す縦罫線
-                e.Graphics.DrawString("＋", fontA, MyBrs, X0 - 20, Y0 - ccc + 45)
-                e.Graphics.DrawString("0", fontA, MyBrs, X0 - 20, Y0 + axisX - ccc)
-                e.Graphics.DrawString("－", fontA, MyBrs, X0 - 20, 300 - Y0 - ccc)
+                e.Graphics.DrawLine(MyLine, X0 + subDay * mmDpi + halfFont, Y0, X0 + subDay * mmDpi + halfFont, 300 - Y0)  '本日を示す縦罫線
+                e.Graphics.DrawString("＋", fontA, MyBrs, X0 - 20, Y0 - halfFont + 45)
+                e.Graphics.DrawString("0", fontA, MyBrs, X0 - 20, Y0 + axisX - halfFont)
+                e.Graphics.DrawString("－", fontA, MyBrs, X0 - 20, 300 - Y0 - halfFont)
 
                 'この辺サイン関数
-                findDatey = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 23 * 2 * Math.PI) * -1
-                findDatep = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 28 * 2 * Math.PI) * -1
-                findDates = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 33 * 2 * Math.PI) * -1
+                findDateP = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 23 * 2 * Math.PI) * -1
+                findDateS = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 28 * 2 * Math.PI) * -1
+                findDateI = Math.Sin(DateDiff(DateInterval.Day, MyBirth, dtBS) / 33 * 2 * Math.PI) * -1
 
 
-                e.Graphics.DrawString("体", fontA, MyBrsP, X0 + i * mmDpi, Y0 + axisX + findDatey * 100 - ccc)
-                e.Graphics.DrawString("心", fontA, MyBrsS, X0 + i * mmDpi, Y0 + axisX + findDatep * 100 - ccc)
-                e.Graphics.DrawString("知", fontA, MyBrsI, X0 + i * mmDpi, Y0 + axisX + findDates * 100 - ccc)
+                e.Graphics.DrawString("体", fontA, MyBrsP, X0 + i * mmDpi, Y0 + axisX + findDateP * 100 - halfFont)
+                e.Graphics.DrawString("心", fontA, MyBrsS, X0 + i * mmDpi, Y0 + axisX + findDateS * 100 - halfFont)
+                e.Graphics.DrawString("知", fontA, MyBrsI, X0 + i * mmDpi, Y0 + axisX + findDateI * 100 - halfFont)
 
                 ' The title starts at the marker column and names the focus date, dtBase plus
                 ' subDay.
-                e.Graphics.DrawString(dtBase.Date.AddDays(subDay) & "　～" & MyName & " さんのバイオリズム～", fontA, MyBrs2, X0 + subDay * mmDpi + ccc, Y0)
+                e.Graphics.DrawString(dtBase.Date.AddDays(subDay) & "　～" & MyName & " さんのバイオリズム～", fontA, MyBrs2, X0 + subDay * mmDpi + halfFont, Y0)
                 e.Graphics.DrawString("クリック＋左右移動で日付スクロール", fontA, MyBrs, 150, 300)
                 dtBS = dtBS.Date.AddDays(1)
             Next
@@ -350,14 +349,14 @@ Public Class Main
 #End Region
 
 #Region "印刷アレコレ"
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPv.Click, btnPrint.Click
+    Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPv.Click, btnPrint.Click
         If sender Is btnPrintPv Then
             Print_Go("PREVIEW")
         ElseIf sender Is btnPrint Then
             Print_Go("PRINT")
         End If
     End Sub
-    Private Sub SlectPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPsize.Click
+    Private Sub SelectPaper(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPsize.Click
         Dim pcd As System.Drawing.Printing.PrintDocument
         Dim pprSize As System.Drawing.Printing.PaperSize
         cmbPsize.Items.Clear()
@@ -497,7 +496,7 @@ Public Class Main
 #End Region
 
 #Region "コメント編集周り"
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHenEnd.Click, btnHenSave.Click, btnHenSel.Click, btnHenA.Click, btnHenAdd.Click, btnHenB.Click, btnHenC.Click, btnHenD.Click, btnHenE.Click, btnHenS.Click, btnHenDl.Click, listHen.SelectedIndexChanged
+    Private Sub Hensyu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHenEnd.Click, btnHenSave.Click, btnHenSel.Click, btnHenA.Click, btnHenAdd.Click, btnHenB.Click, btnHenC.Click, btnHenD.Click, btnHenE.Click, btnHenS.Click, btnHenDl.Click, listHen.SelectedIndexChanged
 
         If sender Is btnHenAdd Then
             If txtHen.Text = "" Then
@@ -618,7 +617,7 @@ Public Class Main
             End If
             listHen.Items(listHen.SelectedIndex) = txtHen.Text
         ElseIf sender Is btnHenSave Then
-            LoadSave.SaveHensyuuFile(strHenFilenName)
+            LoadSave.SaveHensyuuFile(strHenFileName)
         ElseIf sender Is btnHenEnd Then
             pnlHensyu.Visible = False
         End If

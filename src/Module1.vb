@@ -49,5 +49,5 @@ Module Module1
     Public strLc As String = ""
     Public flagLc As Boolean = False
     Public timeLc As Integer = 15
-    Public strHenFilenName As String = ""
+    Public strHenFileName As String = ""
 End Module
